@@ -22,9 +22,10 @@ Public Class ctr_richtextbox
         FindLength = SelectedText.Length
 
         Do
-            ' Find selects each match, so the Selection settings apply to it alone.
+            ' Each match is selected, so the Selection settings apply to it alone.
             RTBstart = Find(SelectedText, ctr, RTBfinds)
             If RTBstart > -1 Then
+                [Select](RTBstart, FindLength)
 
                 SelectionColor = FontColor
                 SelectionFont = New Font(SelectionFont.FontFamily, CSng(Fontsize), SelectionFont.Style)

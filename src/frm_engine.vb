@@ -477,7 +477,7 @@ Public NotInheritable Class frm_engine
         Try
             frm_main.re_max.Visible = False
             frm_main.re_min.Visible = True
-            Width = 508
+            frm_main.Width = 508
             frm_main.BackgroundImage = frm_main.bg_normal.Image
             frm_main.wb_advertisment.Visible = False
             Dim key As RegistryKey

@@ -44,4 +44,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.TALNOTIX.My.MySettings
+            Get
+                Return Global.TALNOTIX.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -1,0 +1,26 @@
+Public Class start_tests
+    Public Sub New()
+        app.start()
+    End Sub
+
+    <Fact>
+    Public Sub first_start_writes_the_default_settings_and_reads_them_back()
+        forms.frm_engine.Close()
+        Registry.LocalMachine.DeleteSubKeyTree(key_name, False)
+
+        forms.frm_engine.Show()
+
+        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey(key_name)
+        Assert.Equal("Windows Key + X", key.GetValue("set_hotkey_keyboard"))
+        Assert.Equal("1", key.GetValue("set_hotkey_mouse"))
+        Assert.Equal("100", key.GetValue("set_show_position_left"))
+        ' create_first_registry sets reg_hotkey_mouse to "0"; load_firsttime reads the key's "1".
+        Assert.Equal("1", mod_common.reg_hotkey_mouse)
+        Assert.Equal("Windows Key + X", mod_common.reg_hotkey_keyboard)
+        Assert.Equal("1", mod_common.reg_cut_string)
+        Assert.Equal("", mod_common.reg_default_form)
+        Assert.Equal(ConnectionState.Open, mod_common.Conn.State)
+        Assert.True(forms.frm_engine.tim_mouse_hotkey.Enabled)
+        Assert.Equal(Application.StartupPath & "\TALNOTIX40.exe", Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run").GetValue("TALNOTIX40"))
+    End Sub
+End Class
