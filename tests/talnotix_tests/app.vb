@@ -18,6 +18,12 @@ Friend Module app
         End Get
     End Property
 
+    Friend ReadOnly Property main As frm_main
+        Get
+            Return My.MyProject.Forms.frm_main
+        End Get
+    End Property
+
     ''' <summary>
     ''' Starts the program on the first call; every call then puts the first start's settings back.
     ''' </summary>
@@ -28,10 +34,9 @@ Friend Module app
             Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(tools, "registry"))
             ' The key that every Windows has, and that load_firsttime writes to.
             Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").Close()
-            ' The browser opener and espeak-ng, writing down what they are given.
-            File.WriteAllText(Path.Combine(tools, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & tools & "/xdg-open.log""" & vbLf)
+            ' An espeak-ng that writes down what it is given.
             File.WriteAllText(Path.Combine(tools, "espeak-ng"), "#!/bin/sh" & vbLf & "cat >> """ & tools & "/espeak-ng.log""" & vbLf)
-            Process.Start("chmod", "+x " & tools & "/xdg-open " & tools & "/espeak-ng").WaitForExit()
+            Process.Start("chmod", "+x " & tools & "/espeak-ng").WaitForExit()
             Environment.SetEnvironmentVariable("PATH", tools & ":" & Environment.GetEnvironmentVariable("PATH"))
             Dim bin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
             mod_common.conn_string_dictionary = mod_common.conn_string_dictionary.Replace(Application.StartupPath, bin)
@@ -65,7 +70,7 @@ Friend Module app
     End Sub
 
     ''' <summary>
-    ''' What a stand-in program wrote down, waiting a little for it.
+    ''' What the test's own program wrote down, waiting a little for it.
     ''' </summary>
     Friend Function tool_log(ByVal name As String) As String
         Dim log As String = Path.Combine(tools, name & ".log")

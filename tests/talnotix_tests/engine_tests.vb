@@ -5,12 +5,6 @@ Public Class engine_tests
         app.start()
     End Sub
 
-    Private ReadOnly Property main As frm_main
-        Get
-            Return forms.frm_main
-        End Get
-    End Property
-
     Private Function stored(ByVal name As String) As Object
         Return Registry.LocalMachine.OpenSubKey(key_name).GetValue(name)
     End Function

@@ -5,12 +5,6 @@ Public Class lookup_tests
         app.start()
     End Sub
 
-    Private ReadOnly Property main As frm_main
-        Get
-            Return forms.frm_main
-        End Get
-    End Property
-
     <Fact>
     Public Sub typed_word_shows_its_meaning_similar_words_and_history()
         look_up("Walk")
