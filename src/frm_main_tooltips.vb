@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports TALNOTIX.mod_common
 ''' <summary>
 ''' The small pop-up that shows a looked-up word's meaning beside the pointer when set_default_form
 ''' is "tooltips"; frm_engine.check_vocab_input places it and picks its background.
@@ -7,23 +5,12 @@ Imports TALNOTIX.mod_common
 Public Class frm_main_tooltips
 
     ''' <summary>
-    ''' Looks vocab_input up with frm_main's query and shows each row, or frm_main's not-found text,
-    ''' laid out and coloured by frm_main.do_display. The tooltip has no similar-word list, so mode
-    ''' changes nothing here.
+    ''' Shows what frm_main's own lookup of vocab_input gives, affix stripping and the not-found
+    ''' text included.
     ''' </summary>
     Public Sub do_translation(ByVal mode As Integer)
         Try
-            Dim tmp_cmd As New OleDbCommand("select* from data_dictionary where vocab = ?", mod_common.Conn)
-            tmp_cmd.Parameters.AddWithValue("@vocab", Trim(mod_common.vocab_input))
-            Dim tmp_dr As OleDbDataReader = tmp_cmd.ExecuteReader()
-            Dim tmp_explan As String = ""
-            While tmp_dr.Read()
-                tmp_explan = tmp_explan & frm_main.fix_null(tmp_dr("vocab").ToString()) & " : " & frm_main.fix_null(tmp_dr("explan").ToString()) & " - " & tmp_dr("source").ToString() & " " & vbCrLf & vbCrLf
-            End While
-            If (tmp_explan = "") Then
-                tmp_explan = frm_main.do_recommand_cut_string(mod_common.vocab_input)
-            End If
-            frm_main.do_display(tmp_explan)
+            frm_main.do_translation(mode)
             ' The laid-out text is copied with its colours and fonts one character at a time, since
             ' Mono's Rtf loses Thai.
             Me.rtb_explan.Text = frm_main.rtb_explan.Text

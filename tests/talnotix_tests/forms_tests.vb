@@ -20,6 +20,11 @@ Public Class forms_tests
         Assert.Contains("หน่วยนับ :  เล่ม", tooltip.rtb_explan.Text)
         Assert.False(forms.frm_main.Visible)
 
+        Assert.Equal("1", mod_common.reg_cut_string)
+        mod_common.vocab_input = "walking"
+        forms.frm_engine.check_vocab_input()
+        Assert.Contains("walk : เดิน", tooltip.rtb_explan.Text)
+
         mod_common.vocab_input = "xyzzy"
         forms.frm_engine.check_vocab_input()
         Assert.Contains("ไม่พบความหมายของคำว่า 'xyzzy'", tooltip.rtb_explan.Text)
