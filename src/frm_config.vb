@@ -38,8 +38,12 @@ Public Class frm_config
             Next
             rKey.SetValue("set_default_form", If(Me.rdo_default_tooltips.Checked, "tooltips", ""))
             rKey.Close()
+            ' load_firsttime shrinks the main window to 1x1 for its first Load; after start-up it
+            ' keeps its size.
+            Dim main_size As Size = frm_main.Size
             frm_engine.UnregisterGlobalHotKey()
             frm_engine.load_firsttime()
+            frm_main.Size = main_size
             Me.Hide()
         Catch ex As Exception
             'pass

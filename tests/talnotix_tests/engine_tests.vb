@@ -90,6 +90,21 @@ Public Class engine_tests
         Assert.Equal("1", stored("set_show_mode"))
     End Sub
 
+    <Fact>
+    Public Sub after_a_save_the_tray_opens_the_whole_main_window()
+        forms.frm_main = Nothing
+        Dim tray As NotifyIcon = forms.frm_engine.taskbar_icon
+        Dim double_click As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
+        raise(tray, "OnMouseDoubleClick", double_click)
+        Assert.Equal(New Size(508, 500), main.Size)
+
+        forms.frm_engine.mnu_config.PerformClick()
+        forms.frm_config.btn_save.PerformClick()
+        raise(tray, "OnMouseDoubleClick", double_click)
+        Assert.True(main.Visible)
+        Assert.Equal(New Size(508, 500), main.Size)
+    End Sub
+
     Private Sub hotkey()
         Dim message As Message = Message.Create(forms.frm_engine.Handle, &H312, IntPtr.Zero, IntPtr.Zero)
         GetType(frm_engine).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(forms.frm_engine, {message})
