@@ -62,14 +62,16 @@ Public Class engine_tests
         Assert.Equal(New Point(350, 240), main.Location)
     End Sub
 
+    Private Sub tray_double_click()
+        raise(forms.frm_engine.taskbar_icon, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+    End Sub
+
     <Fact>
     Public Sub tray_double_click_and_menu_show_one_window_at_a_time()
-        Dim tray As NotifyIcon = forms.frm_engine.taskbar_icon
-        Dim double_click As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
-        raise(tray, "OnMouseDoubleClick", double_click)
+        tray_double_click()
         Assert.True(main.Visible)
         Assert.True(mod_common.is_frm_main_show)
-        raise(tray, "OnMouseDoubleClick", double_click)
+        tray_double_click()
         Assert.False(main.Visible)
 
         forms.frm_engine.mnu_config.PerformClick()
@@ -83,8 +85,8 @@ Public Class engine_tests
 
         ' Collapsed to the strip and hidden, the window comes back at full width.
         raise(main.re_min, "OnClick", EventArgs.Empty)
-        raise(tray, "OnMouseDoubleClick", double_click)
-        raise(tray, "OnMouseDoubleClick", double_click)
+        tray_double_click()
+        tray_double_click()
         Assert.Equal(508, main.Width)
         Assert.True(main.re_min.Visible)
         Assert.Equal("1", stored("set_show_mode"))
@@ -93,14 +95,12 @@ Public Class engine_tests
     <Fact>
     Public Sub after_a_save_the_tray_opens_the_whole_main_window()
         forms.frm_main = Nothing
-        Dim tray As NotifyIcon = forms.frm_engine.taskbar_icon
-        Dim double_click As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
-        raise(tray, "OnMouseDoubleClick", double_click)
+        tray_double_click()
         Assert.Equal(New Size(508, 500), main.Size)
 
         forms.frm_engine.mnu_config.PerformClick()
         forms.frm_config.btn_save.PerformClick()
-        raise(tray, "OnMouseDoubleClick", double_click)
+        tray_double_click()
         Assert.True(main.Visible)
         Assert.Equal(New Size(508, 500), main.Size)
     End Sub
