@@ -64,8 +64,8 @@ Public NotInheritable Class frm_engine
         Try
             Dim key As RegistryKey
             ' A missing settings key is treated as the first run.
-            key = Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40", True)
-            If key Is Nothing Then create_first_registry()
+            key = Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40")
+            If key Is Nothing Then create_first_registry() Else key.Close()
 
             load_firsttime()
 
@@ -287,14 +287,15 @@ Public NotInheritable Class frm_engine
         End Try
     End Function
     ''' <summary>
-    ''' The settings key is opened for writing under HKLM. If it cannot be opened, key is Nothing,
-    ''' the first GetValue throws, and the rest of this setup is skipped silently.
+    ''' The settings key under HKLM is only read. If it is missing, key is Nothing, the first
+    ''' GetValue throws, and the rest of this setup is skipped silently. A start-up key that can't
+    ''' be opened for writing leaves only the start-up entry unwritten.
     ''' </summary>
     Public Sub load_firsttime()
         Try
             Dim key As RegistryKey
             Dim key2 As RegistryKey
-            key = Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40", True)
+            key = Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40")
             If Conn.State = ConnectionState.Closed Then
                 Conn.Open()
             End If
@@ -332,19 +333,22 @@ Public NotInheritable Class frm_engine
             reg_show_mode = key.GetValue("set_show_mode", 1)
             reg_from_move = key.GetValue("set_from_move", 1)
             reg_default_form = key.GetValue("set_default_form", 1)
+            key.Close()
 
             ' When starting with Windows is off, the Run value is set to "" rather than removed.
             ' When it is on, the path is written only if the value is empty.
-            key2 = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run\", True)
-            If reg_load_startup = "1" Then
-                If key2.GetValue("TALNOTIX40", "") = "" Then
-                    key2.SetValue("TALNOTIX40", Application.StartupPath & "\TALNOTIX40.exe")
+            Try
+                key2 = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run\", True)
+                If reg_load_startup = "1" Then
+                    If key2.GetValue("TALNOTIX40", "") = "" Then
+                        key2.SetValue("TALNOTIX40", Application.StartupPath & "\TALNOTIX40.exe")
+                    End If
+                Else
+                    key2.SetValue("TALNOTIX40", "")
                 End If
-            Else
-                key2.SetValue("TALNOTIX40", "")
-            End If
-            key.Close()
-            key2.Close()
+                key2.Close()
+            Catch ex As Exception
+            End Try
             If reg_hotkey_mouse = "1" Then
                 tim_mouse_hotkey.Enabled = True
             End If
@@ -382,11 +386,12 @@ Public NotInheritable Class frm_engine
           ByVal modifiers As Integer, ByVal iID As Integer)
         Try
             hotkeyID(iID) = GlobalAddAtom(iID.ToString())
-            If (hotkeyID(iID) = GlobalAddAtom(iID.ToString())) = False Then
+            If hotkeyID(iID) = 0 Then
             End If
 
             ' Now, use that atom to register my hot key. 
             If RegisterHotKey(Me.Handle, hotkeyID(iID), modifiers, hotkey) = 0 Then
+                MsgBox("ไม่สามารถใช้คีย์ลัดนี้ได้ กรุณาเลือกคีย์ลัดอื่นที่หน้าตั้งค่า", MsgBoxStyle.Exclamation, Nothing)
             End If
         Catch ex As Exception
             UnregisterGlobalHotKey()
@@ -506,6 +511,7 @@ Public NotInheritable Class frm_engine
         On Error Resume Next
         Dim key As RegistryKey
         key = Registry.LocalMachine.CreateSubKey("Software\Wow6432Node\TALNOTIX40")
+        key.Close()
         key = Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40", True)
         key.SetValue("set_font_size", "10")
         key.SetValue("set_font_style", "Tahoma")

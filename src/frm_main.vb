@@ -44,10 +44,9 @@ Public Class frm_main
     End Sub
 
     Private Sub frm_main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Reads settings from HKLM\Software\Wow6432Node\TALNOTIX40 with write access. When the key is
-        ' absent, OpenSubKey returns Nothing, the first GetValue throws, and the catch skips the
-        ' rest of this setup, so the designer layout stays. Opening for write without write rights
-        ' to that key ends the same way. Missing position values default to 100, 100.
+        ' Reads settings from HKLM\Software\Wow6432Node\TALNOTIX40. When the key is absent,
+        ' OpenSubKey returns Nothing, the first GetValue throws, and the catch skips the rest of this
+        ' setup, so the designer layout stays. Missing position values default to 100, 100.
         Try
             'init show open max or min
             re_max.Visible = False
@@ -55,7 +54,7 @@ Public Class frm_main
 
             'get registry
             Dim rKey As Microsoft.Win32.RegistryKey
-            rKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40", True)
+            rKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Wow6432Node\TALNOTIX40")
 
             'set position left
             Me.newPoint = Me.Location : Me.newPoint.X = CInt(rKey.GetValue("set_show_position_left", 100))
@@ -322,6 +321,7 @@ Public Class frm_main
                 tmp_explan = tmp_explan & Me.fix_null(tmp_dr("vocab").ToString()) & " : " & Me.fix_null(tmp_dr("explan").ToString()) & " - " & tmp_dr("source").ToString() & " " & vbCrLf & vbCrLf
                 tmp_row = tmp_row + 1
             End While
+            tmp_dr.Close()
             Me.txt_keyword.ForeColor = System.Drawing.Color.FromArgb(0, 0, 64)
 
             ' Affix stripping is tried only when the cut-string setting is "1" and the input
@@ -355,6 +355,7 @@ Public Class frm_main
                                     tmp_explan = tmp_explan & Me.fix_null(tmp_dr("vocab").ToString()) & " : " & Me.fix_null(tmp_dr("explan").ToString()) & " - " & tmp_dr("source").ToString() & " " & vbCrLf & vbCrLf
                                     tmp_row = tmp_row + 1
                                 End While
+                                tmp_dr.Close()
                                 Me.txt_keyword.ForeColor = System.Drawing.Color.Brown
                                 Me.txt_keyword.Text = mod_common.vocab_input
                                 mod_common.vocab_input_old = mod_common.vocab_input
@@ -380,11 +381,12 @@ Public Class frm_main
                                     tmp_explan = tmp_explan & Me.fix_null(tmp_dr("vocab").ToString()) & " : " & Me.fix_null(tmp_dr("explan").ToString()) & " - " & tmp_dr("source").ToString() & " " & vbCrLf & vbCrLf
                                     tmp_row = tmp_row + 1
                                 End While
+                                tmp_dr.Close()
                                 Me.txt_keyword.ForeColor = System.Drawing.Color.Red
                                 Me.txt_keyword.Text = mod_common.vocab_input
                                 mod_common.vocab_input_old = mod_common.vocab_input
                                 If (tmp_row > 0) Then
-                                    Me.txt_keyword.SelectionStart = Len(mod_common.vocab_input) - Len(arr_temp_2(0))
+                                    Me.txt_keyword.SelectionStart = 0
                                     Me.txt_keyword.SelectionLength = Len(arr_temp_2(0))
                                     Exit For
                                 Else
@@ -922,7 +924,7 @@ Public Class frm_main
     Private Sub pb_speech_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_speech.Click
         ' SpeakAsync returns at once and queues the text behind any speech still playing, so
         ' repeated clicks are read one after another.
-        p_objSynth.SpeakAsync(mod_common.vocab_input.ToString)
+        p_objSynth.SpeakAsync(Replace(mod_common.vocab_input.ToString, "-o-", "'"))
     End Sub
 
     Private Sub pb_speech_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_speech.MouseHover
@@ -973,9 +975,10 @@ Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Returns the Latin letters of the space- or comma-delimited word at (X, Y), or Nothing when
-    ''' pointN is 0. word_end holds the left boundary found scanning back, and word_start the
-    ''' position past the right boundary.
+    ''' Returns the Latin letters of the word at (X, Y), delimited by spaces, commas or line breaks,
+    ''' or Nothing when pointN is negative. pointN is zero-based, so the scans start at the
+    ''' one-based position pointN + 1. word_end holds the left boundary found scanning back, and
+    ''' word_start the position past the right boundary.
     ''' </summary>
     Public Function richtextbox_get_word_under_mouse(ByRef Rtf As RichTextBox, ByVal X As Integer, ByVal Y As Integer) As String
         Dim P As New Point
@@ -987,12 +990,12 @@ Public Class frm_main
 
         With Rtf
             word_length = Len(.Text)
-            Dim txt_itzai As String = Replace(.Text, ",", " ")
+            Dim txt_itzai As String = Replace(Replace(.Text, ",", " "), vbLf, " ")
 
             'Display current mouse word
             pointN = Rtf.GetCharIndexFromPosition(P)
-            If pointN > 0 Then
-                For i% = pointN To 1 Step -1
+            If pointN >= 0 Then
+                For i% = pointN + 1 To 1 Step -1
                     If Mid(txt_itzai, i%, 1) = " " _
                         Or Mid(txt_itzai, i%, 1) = vbCr _
                         Or i% = 1 Then 'next word
@@ -1005,7 +1008,7 @@ Public Class frm_main
                         Exit For
                     End If
                 Next
-                For i% = pointN To word_length
+                For i% = pointN + 1 To word_length
                     If Mid(txt_itzai, i%, 1) = " " _
                         Or Mid(txt_itzai, i%, 1) = vbCr _
                         Or i% = word_length Then 'next word

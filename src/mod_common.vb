@@ -78,7 +78,7 @@ Module mod_common
                 pt.Y = Y
                 poz = Rtf.GetCharIndexFromPosition(pt)
                 'Make sure that if you are within the text 
-                If poz > 0 Then
+                If poz >= 0 Then
                     'Store the text into a String variable
                     InputText = Rtf.Text
                     'Set the start and end position to the clicked position (current position)

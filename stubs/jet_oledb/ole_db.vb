@@ -80,6 +80,10 @@ Public Class OleDbDataReader
             Return reader(column_name)
         End Get
     End Property
+
+    Public Sub Close()
+        reader.Close()
+    End Sub
 End Class
 
 Public Class OleDbDataAdapter

@@ -39,6 +39,6 @@ Public Class rules_tests
         Assert.Equal("dog", forms.frm_main.richtextbox_get_word_under_mouse(rtb, at.X + 1, at.Y + 3))
 
         Assert.Null(mod_common.get_word_under_mouse_over_richtextbox(rtb, 300, 300))
-        Assert.Equal("", forms.frm_main.richtextbox_get_word_under_mouse(rtb, 300, 300))
+        Assert.Null(forms.frm_main.richtextbox_get_word_under_mouse(rtb, 300, 300))
     End Sub
 End Class

@@ -22,5 +22,12 @@ Public Class start_tests
         Assert.Equal(ConnectionState.Open, mod_common.Conn.State)
         Assert.True(forms.frm_engine.tim_mouse_hotkey.Enabled)
         Assert.Equal(Application.StartupPath & "\TALNOTIX40.exe", Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run").GetValue("TALNOTIX40"))
+
+        ' A start-up key that can't be opened for writing leaves the rest of the start to run.
+        forms.frm_engine.Close()
+        Registry.LocalMachine.DeleteSubKeyTree("Software\Microsoft\Windows\CurrentVersion\Run")
+        forms.frm_engine.Show()
+        Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").Close()
+        Assert.True(forms.frm_engine.tim_mouse_hotkey.Enabled)
     End Sub
 End Class
