@@ -53,6 +53,13 @@ Friend Module app
     End Sub
 
     ''' <summary>
+    ''' A value stored in the settings key.
+    ''' </summary>
+    Friend Function stored(ByVal name As String) As Object
+        Return Registry.LocalMachine.OpenSubKey(key_name).GetValue(name)
+    End Function
+
+    ''' <summary>
     ''' Raises a control's event through its protected On... method, as a user's action does.
     ''' </summary>
     Friend Sub raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)

@@ -5,10 +5,6 @@ Public Class engine_tests
         app.start()
     End Sub
 
-    Private Function stored(ByVal name As String) As Object
-        Return Registry.LocalMachine.OpenSubKey(key_name).GetValue(name)
-    End Function
-
     <Fact>
     Public Sub size_buttons_and_title_double_click_switch_the_window_and_store_the_mode()
         look_up("book")

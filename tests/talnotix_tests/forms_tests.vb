@@ -42,11 +42,10 @@ Public Class forms_tests
         config.rdo_default_tooltips.Checked = True
         config.btn_save.PerformClick()
 
-        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey(key_name)
-        Assert.Equal("0", key.GetValue("set_cut_string"))
-        Assert.Equal("Alt + S", key.GetValue("set_hotkey_keyboard"))
-        Assert.Equal("tooltips", key.GetValue("set_default_form"))
-        Assert.Equal("1", key.GetValue("set_hotkey_mouse"))
+        Assert.Equal("0", stored("set_cut_string"))
+        Assert.Equal("Alt + S", stored("set_hotkey_keyboard"))
+        Assert.Equal("tooltips", stored("set_default_form"))
+        Assert.Equal("1", stored("set_hotkey_mouse"))
         Assert.Equal("0", mod_common.reg_cut_string)
         Assert.Equal("Alt + S", mod_common.reg_hotkey_keyboard)
         Assert.Equal("tooltips", mod_common.reg_default_form)
@@ -65,7 +64,7 @@ Public Class forms_tests
 
         forms.frm_config.Show()
         Assert.True(forms.frm_config.chk_cut_string.Checked)
-        Assert.Equal("1", Registry.LocalMachine.OpenSubKey(key_name).GetValue("set_cut_string"))
+        Assert.Equal("1", stored("set_cut_string"))
     End Sub
 
     <Fact>

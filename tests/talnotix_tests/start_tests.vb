@@ -10,10 +10,9 @@ Public Class start_tests
 
         forms.frm_engine.Show()
 
-        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey(key_name)
-        Assert.Equal("Windows Key + X", key.GetValue("set_hotkey_keyboard"))
-        Assert.Equal("1", key.GetValue("set_hotkey_mouse"))
-        Assert.Equal("100", key.GetValue("set_show_position_left"))
+        Assert.Equal("Windows Key + X", stored("set_hotkey_keyboard"))
+        Assert.Equal("1", stored("set_hotkey_mouse"))
+        Assert.Equal("100", stored("set_show_position_left"))
         ' create_first_registry sets reg_hotkey_mouse to "0"; load_firsttime reads the key's "1".
         Assert.Equal("1", mod_common.reg_hotkey_mouse)
         Assert.Equal("Windows Key + X", mod_common.reg_hotkey_keyboard)
