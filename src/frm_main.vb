@@ -977,52 +977,51 @@ Public Class frm_main
     ''' <summary>
     ''' Returns the Latin letters of the word at (X, Y), delimited by spaces, commas or line breaks,
     ''' or Nothing when pointN is negative. pointN is zero-based, so the scans start at the
-    ''' one-based position pointN + 1. word_end holds the left boundary found scanning back, and
-    ''' word_start the position past the right boundary.
+    ''' one-based position pointN + 1. word_end is the position past the right boundary.
     ''' </summary>
     Public Function richtextbox_get_word_under_mouse(ByRef Rtf As RichTextBox, ByVal X As Integer, ByVal Y As Integer) As String
         Dim P As New Point
         P.X = X : P.Y = Y
 
-        Dim word_end As Integer, word_start As Integer, word_length As Integer
+        Dim word_start As Integer, word_end As Integer, text_length As Integer
         Dim pointN As Integer
         Dim txt As String = Nothing
 
         With Rtf
-            word_length = Len(.Text)
-            Dim txt_itzai As String = Replace(Replace(.Text, ",", " "), vbLf, " ")
+            text_length = Len(.Text)
+            Dim txt_spaced As String = Replace(Replace(.Text, ",", " "), vbLf, " ")
 
             'Display current mouse word
             pointN = Rtf.GetCharIndexFromPosition(P)
             If pointN >= 0 Then
                 For i% = pointN + 1 To 1 Step -1
-                    If Mid(txt_itzai, i%, 1) = " " _
-                        Or Mid(txt_itzai, i%, 1) = vbCr _
+                    If Mid(txt_spaced, i%, 1) = " " _
+                        Or Mid(txt_spaced, i%, 1) = vbCr _
                         Or i% = 1 Then 'next word
 
-                        If Mid(txt_itzai, i%, 1) = vbCr Then
-                            word_end = i% - 1
+                        If Mid(txt_spaced, i%, 1) = vbCr Then
+                            word_start = i% - 1
                         Else
-                            word_end = i%
+                            word_start = i%
                         End If
                         Exit For
                     End If
                 Next
-                For i% = pointN + 1 To word_length
-                    If Mid(txt_itzai, i%, 1) = " " _
-                        Or Mid(txt_itzai, i%, 1) = vbCr _
-                        Or i% = word_length Then 'next word
-                        word_start = i% + 1
+                For i% = pointN + 1 To text_length
+                    If Mid(txt_spaced, i%, 1) = " " _
+                        Or Mid(txt_spaced, i%, 1) = vbCr _
+                        Or i% = text_length Then 'next word
+                        word_end = i% + 1
                         Exit For
                     End If
                 Next
                 ' Example: "big dog" with the pointer on "o" gives pointN 5. Scanning back stops
-                ' at the space, so word_end is 4; scanning forward reaches the end, so word_start
+                ' at the space, so word_start is 4; scanning forward reaches the end, so word_end
                 ' is 8. Mid(text, 4, 4) is " dog", trimmed to "dog". Letters outside A-Z and a-z
                 ' are removed, so a Thai word comes back empty.
-                If word_start >= word_end Then
+                If word_end >= word_start Then
                     Dim regular As String = "[^A-Za-z]"
-                    txt = System.Text.RegularExpressions.Regex.Replace(Trim(Mid(txt_itzai, word_end, word_start - word_end)), regular, String.Empty)
+                    txt = System.Text.RegularExpressions.Regex.Replace(Trim(Mid(txt_spaced, word_start, word_end - word_start)), regular, String.Empty)
                 End If
             End If
         End With
