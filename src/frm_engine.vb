@@ -47,8 +47,8 @@ Public NotInheritable Class frm_engine
     ''' Stays 0,0 until the first left click, so an earlier lookup in the main window lands at (-10,
     ''' 30).
     ''' </summary>
-    Dim aPointX As Int32
-    Dim aPointY As Int32
+    Dim lastClickX As Int32
+    Dim lastClickY As Int32
 
     Private Sub frm_engine_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -116,8 +116,8 @@ Public NotInheritable Class frm_engine
             Dim vocab_hot_key As Object
             ' The last left-button position anchors where the result window is placed.
             If GetAsyncKeyState(1) <> 0 Then 'mouse left button
-                aPointX = get_cursor_pos.X
-                aPointY = get_cursor_pos.Y
+                lastClickX = get_cursor_pos.X
+                lastClickY = get_cursor_pos.Y
             End If
             If GetAsyncKeyState(4) <> 0 Then 'mouse middle button
                 vocab_hot_key = Replace(get_clipboard(), Chr(39), "-o-")
@@ -136,12 +136,12 @@ Public NotInheritable Class frm_engine
             ' The same guards as the callers: not empty, not the word already shown, and shorter
             ' than 30 characters.
             If vocab_input <> "" And vocab_input <> vocab_input_old And Len(vocab_input) < 30 Then
-                Dim MaxBoundsWidth As Long = Screen.PrimaryScreen.Bounds.Width
-                Dim MaxBoundsHeight As Integer = Screen.PrimaryScreen.Bounds.Height
-                Dim MaxBoundsWidth1 As Integer
-                Dim MaxBoundsHeight1 As Integer
-                Dim MaxBoundsWidth2 As Long
-                Dim MaxBoundsHeight2 As Integer
+                Dim ScreenWidth As Long = Screen.PrimaryScreen.Bounds.Width
+                Dim ScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
+                Dim FormWidth As Integer
+                Dim FormHeight As Integer
+                Dim LimitX As Long
+                Dim LimitY As Integer
                 ' The main window is used unless tooltips is the default, and also whenever the
                 ' main window is already open.
                 If reg_default_form <> "tooltips" Or is_frm_main_show = True Then
@@ -152,27 +152,27 @@ Public NotInheritable Class frm_engine
 
                     frm_main.rtb_explan.Clear()
                     If reg_from_move = "1" Then
-                        MaxBoundsWidth1 = frm_main.Width
-                        MaxBoundsHeight1 = frm_main.Height
-                        MaxBoundsWidth2 = MaxBoundsWidth - MaxBoundsWidth1
-                        MaxBoundsHeight2 = MaxBoundsHeight - MaxBoundsHeight1
+                        FormWidth = frm_main.Width
+                        FormHeight = frm_main.Height
+                        LimitX = ScreenWidth - FormWidth
+                        LimitY = ScreenHeight - FormHeight
                         ' Picks the screen quadrant by comparing the cursor with the primary
                         ' screen size minus the form size. For a 1920x1080 screen and a 508x500
                         ' form, the limits are 1412 and 580. A cursor at (1500, 700) matches the
                         ' first branch, so the form goes to (992, 200), above and left of the
                         ' cursor. On a tie the first matching branch wins.
-                        If aPointX >= MaxBoundsWidth2 And aPointY >= MaxBoundsHeight2 Then
-                            newPoint.X = aPointX - MaxBoundsWidth1
-                            newPoint.Y = aPointY - MaxBoundsHeight1
-                        ElseIf aPointY >= MaxBoundsHeight2 And aPointX <= MaxBoundsWidth2 Then
-                            newPoint.X = aPointX
-                            newPoint.Y = aPointY - MaxBoundsHeight1
-                        ElseIf aPointX >= MaxBoundsWidth2 And aPointY <= MaxBoundsHeight2 Then
-                            newPoint.X = aPointX - MaxBoundsWidth1 + 10
-                            newPoint.Y = aPointY + 30
-                        ElseIf aPointX <= MaxBoundsWidth2 And aPointY <= MaxBoundsHeight2 Then
-                            newPoint.X = aPointX - 10
-                            newPoint.Y = aPointY + 30
+                        If lastClickX >= LimitX And lastClickY >= LimitY Then
+                            newPoint.X = lastClickX - FormWidth
+                            newPoint.Y = lastClickY - FormHeight
+                        ElseIf lastClickY >= LimitY And lastClickX <= LimitX Then
+                            newPoint.X = lastClickX
+                            newPoint.Y = lastClickY - FormHeight
+                        ElseIf lastClickX >= LimitX And lastClickY <= LimitY Then
+                            newPoint.X = lastClickX - FormWidth + 10
+                            newPoint.Y = lastClickY + 30
+                        ElseIf lastClickX <= LimitX And lastClickY <= LimitY Then
+                            newPoint.X = lastClickX - 10
+                            newPoint.Y = lastClickY + 30
                         End If
                         frm_main.Location = newPoint
                     End If
@@ -192,35 +192,35 @@ Public NotInheritable Class frm_engine
                     ' 1x1, and the limits below depend on it.
                     frm_main_tooltips.Height = 169
                     frm_main_tooltips.Width = 329
-                    MaxBoundsWidth1 = frm_main_tooltips.Width
-                    MaxBoundsHeight1 = frm_main_tooltips.Height
+                    FormWidth = frm_main_tooltips.Width
+                    FormHeight = frm_main_tooltips.Height
                     ' The tooltip keeps an extra 50 px margin: with a 1920x1080 screen and a
                     ' 329x169 tooltip, the limits are 1541 and 861.
-                    MaxBoundsWidth2 = MaxBoundsWidth - MaxBoundsWidth1 - 50
-                    MaxBoundsHeight2 = MaxBoundsHeight - MaxBoundsHeight1 - 50
+                    LimitX = ScreenWidth - FormWidth - 50
+                    LimitY = ScreenHeight - FormHeight - 50
                     ' The panel stays hidden while the tooltip moves and translates, and is shown
                     ' only afterwards.
                     frm_main_tooltips.p_main.Hide()
-                    If aPointX >= MaxBoundsWidth2 And aPointY >= MaxBoundsHeight2 Then
+                    If lastClickX >= LimitX And lastClickY >= LimitY Then
                         frm_main_tooltips.Hide()
-                        newPoint.X = aPointX - MaxBoundsWidth1 + 15
-                        newPoint.Y = aPointY - MaxBoundsHeight1 - 20
+                        newPoint.X = lastClickX - FormWidth + 15
+                        newPoint.Y = lastClickY - FormHeight - 20
                         Dim bitmap1 As Bitmap = CType(frm_main_tooltips.bg_bot_right.Image, Bitmap)
                         bitmap1.MakeTransparent(Color.Red)
                         frm_main_tooltips.BackgroundImage = bitmap1
                         frm_main_tooltips.TransparencyKey = Color.Red
                         frm_main_tooltips.p_main.Location = New Point(5, 5)
-                    ElseIf aPointY >= MaxBoundsHeight2 And aPointX <= MaxBoundsWidth2 Then
-                        newPoint.X = aPointX - 15
-                        newPoint.Y = aPointY - MaxBoundsHeight1 - 20
+                    ElseIf lastClickY >= LimitY And lastClickX <= LimitX Then
+                        newPoint.X = lastClickX - 15
+                        newPoint.Y = lastClickY - FormHeight - 20
                         Dim bitmap1 As Bitmap = CType(frm_main_tooltips.bg_bot_left.Image, Bitmap)
                         bitmap1.MakeTransparent(Color.Red)
                         frm_main_tooltips.BackgroundImage = bitmap1
                         frm_main_tooltips.TransparencyKey = Color.Red
                         frm_main_tooltips.p_main.Location = New Point(5, 5)
-                    ElseIf aPointX >= MaxBoundsWidth2 And aPointY <= MaxBoundsHeight2 Then
-                        newPoint.X = aPointX - MaxBoundsWidth1 + 10
-                        newPoint.Y = aPointY + 30
+                    ElseIf lastClickX >= LimitX And lastClickY <= LimitY Then
+                        newPoint.X = lastClickX - FormWidth + 10
+                        newPoint.Y = lastClickY + 30
                         Dim bitmap1 As Bitmap = CType(frm_main_tooltips.bg_top_right.Image, Bitmap)
                         bitmap1.MakeTransparent(Color.Red)
                         frm_main_tooltips.BackgroundImage = bitmap1
@@ -228,9 +228,9 @@ Public NotInheritable Class frm_engine
                         ' In the two layouts below the cursor, the panel sits at y 41 instead of
                         ' 5.
                         frm_main_tooltips.p_main.Location = New Point(5, 41)
-                    ElseIf aPointX <= MaxBoundsWidth2 And aPointY <= MaxBoundsHeight2 Then
-                        newPoint.X = aPointX - 10
-                        newPoint.Y = aPointY + 30
+                    ElseIf lastClickX <= LimitX And lastClickY <= LimitY Then
+                        newPoint.X = lastClickX - 10
+                        newPoint.Y = lastClickY + 30
                         Dim bitmap1 As Bitmap = CType(frm_main_tooltips.bg_top_left.Image, Bitmap)
                         bitmap1.MakeTransparent(Color.Red)
                         frm_main_tooltips.BackgroundImage = bitmap1

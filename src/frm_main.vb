@@ -8,12 +8,12 @@ Imports TALNOTIX.mod_common
 
 Public Class frm_main
     ''' <summary>
-    ''' newPoint is scratch for the loaded position; aPointX and aPointY hold the drag offset
-    ''' between MouseDown and MouseMove.
+    ''' newPoint is scratch for the loaded position; the drag offset is kept from MouseDown for
+    ''' MouseMove.
     ''' </summary>
     Dim newPoint As New Point
-    Dim aPointX As Integer
-    Dim aPointY As Integer
+    Dim dragOffsetX As Integer
+    Dim dragOffsetY As Integer
     Private p_objSynth As New System.Speech.Synthesis.SpeechSynthesizer
 
     Public Str As String
@@ -114,8 +114,8 @@ Public Class frm_main
     ''' </summary>
     Private Sub lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_bar.MouseDown
         Try
-            aPointX = mod_common.get_cursor_pos.X - Me.Location.X
-            aPointY = mod_common.get_cursor_pos.Y - Me.Location.Y
+            dragOffsetX = mod_common.get_cursor_pos.X - Me.Location.X
+            dragOffsetY = mod_common.get_cursor_pos.Y - Me.Location.Y
         Catch ex As Exception
             'Pass
         End Try
@@ -128,8 +128,8 @@ Public Class frm_main
             ' last drag position is what the next start reads back.
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 Dim xPoint As Point
-                xPoint.X = mod_common.get_cursor_pos.X - aPointX
-                xPoint.Y = mod_common.get_cursor_pos.Y - aPointY
+                xPoint.X = mod_common.get_cursor_pos.X - dragOffsetX
+                xPoint.Y = mod_common.get_cursor_pos.Y - dragOffsetY
                 Me.Location = xPoint
                 'Save new postion to registry
                 Dim rKey As Microsoft.Win32.RegistryKey

@@ -123,7 +123,7 @@ Public Class engine_tests
         mod_common.reg_from_move = "1"
         main.Size = New Size(508, 500)
         Dim screen_size As Size = Screen.PrimaryScreen.Bounds.Size
-        Dim click As FieldInfo() = {GetType(frm_engine).GetField("aPointX", BindingFlags.Instance Or BindingFlags.NonPublic), GetType(frm_engine).GetField("aPointY", BindingFlags.Instance Or BindingFlags.NonPublic)}
+        Dim click As FieldInfo() = {GetType(frm_engine).GetField("lastClickX", BindingFlags.Instance Or BindingFlags.NonPublic), GetType(frm_engine).GetField("lastClickY", BindingFlags.Instance Or BindingFlags.NonPublic)}
 
         click(0).SetValue(forms.frm_engine, screen_size.Width - 80)
         click(1).SetValue(forms.frm_engine, screen_size.Height - 20)
