@@ -16,7 +16,7 @@ Public Class frm_main
     Dim dragOffsetY As Integer
     Private p_objSynth As New System.Speech.Synthesis.SpeechSynthesizer
 
-    Public Str As String
+    Public str_word As String
     Public ReplaceStr As String
     Public str_detect As String
     Public txt_help_cut_string As String
@@ -335,13 +335,13 @@ Public Class frm_main
                     'Checking vocab is this vocab can search or not?
                     Dim cut_string As String = Me.check_cut_string(mod_common.vocab_input)
                     If (cut_string <> "") Then
-                        Dim arr_temp_1() As String = Split(cut_string, ",")
-                        For temp_i_0 As Integer = 0 To UBound(arr_temp_1)
-                            Dim arr_temp_2() As String = Split(arr_temp_1(temp_i_0), "|")
-                            If arr_temp_2(1) = "pos" Then
+                        Dim arr_affix() As String = Split(cut_string, ",")
+                        For i As Integer = 0 To UBound(arr_affix)
+                            Dim arr_affix_part() As String = Split(arr_affix(i), "|")
+                            If arr_affix_part(1) = "pos" Then
                                 ' Removes the suffix from the end: "walking" with "ing|pos" gives
                                 ' Mid("walking", 1, 7 - 3) = "walk".
-                                Dim new_vocap As String = Mid(mod_common.vocab_input, 1, Len(mod_common.vocab_input) - Len(arr_temp_2(0)))
+                                Dim new_vocap As String = Mid(mod_common.vocab_input, 1, Len(mod_common.vocab_input) - Len(arr_affix_part(0)))
                                 Me.show_similar_vocap(new_vocap)
                                 tmp_cmd = New OleDbCommand("select* from data_dictionary where vocab = ?", mod_common.Conn)
                                 tmp_cmd.Parameters.AddWithValue("@vocab", Trim(new_vocap))
@@ -360,17 +360,17 @@ Public Class frm_main
                                 Me.txt_keyword.Text = mod_common.vocab_input
                                 mod_common.vocab_input_old = mod_common.vocab_input
                                 If (tmp_row > 0) Then
-                                    Me.txt_keyword.SelectionStart = Len(mod_common.vocab_input) - Len(arr_temp_2(0))
-                                    Me.txt_keyword.SelectionLength = Len(arr_temp_2(0))
+                                    Me.txt_keyword.SelectionStart = Len(mod_common.vocab_input) - Len(arr_affix_part(0))
+                                    Me.txt_keyword.SelectionLength = Len(arr_affix_part(0))
                                     Exit For
                                 Else
                                     tmp_explan = Me.do_recommand_cut_string(mod_common.vocab_input)
                                 End If
-                            ElseIf arr_temp_2(1) = "pre" Then
+                            ElseIf arr_affix_part(1) = "pre" Then
                                 ' Removes the prefix from the start: "unhappy" with "un|pre" gives
                                 ' Mid("unhappy", 3, 7) = "happy"; Mid clips a length that runs
                                 ' past the end.
-                                Dim new_vocap As String = Mid(mod_common.vocab_input, Len(arr_temp_2(0)) + 1, Len(mod_common.vocab_input))
+                                Dim new_vocap As String = Mid(mod_common.vocab_input, Len(arr_affix_part(0)) + 1, Len(mod_common.vocab_input))
                                 Me.show_similar_vocap(new_vocap)
                                 tmp_cmd = New OleDbCommand("select* from data_dictionary where vocab = ?", mod_common.Conn)
                                 tmp_cmd.Parameters.AddWithValue("@vocab", Trim(new_vocap))
@@ -387,13 +387,13 @@ Public Class frm_main
                                 mod_common.vocab_input_old = mod_common.vocab_input
                                 If (tmp_row > 0) Then
                                     Me.txt_keyword.SelectionStart = 0
-                                    Me.txt_keyword.SelectionLength = Len(arr_temp_2(0))
+                                    Me.txt_keyword.SelectionLength = Len(arr_affix_part(0))
                                     Exit For
                                 Else
                                     tmp_explan = Me.do_recommand_cut_string(mod_common.vocab_input)
                                 End If
                             End If
-                        Next temp_i_0
+                        Next i
                     Else
                         tmp_explan = Me.do_recommand_cut_string(mod_common.vocab_input)
                     End If
@@ -454,16 +454,16 @@ Public Class frm_main
             cut_string = Me.check_cut_string(vocab_input)
 
             If (cut_string <> "") Then
-                Dim arr_vocap() As String = Split(cut_string, ",")
+                Dim arr_affix() As String = Split(cut_string, ",")
 
-                For temp_i_0 As Integer = 0 To UBound(arr_vocap)
-                    Dim arr_vocap2() As String = Split(arr_vocap(temp_i_0), "|")
-                    If arr_vocap2(1) = "pos" Then
-                        tmp_message = "อักษร -" & arr_vocap2(0) & " ท้ายคำศัพท์ , " & tmp_message
+                For i As Integer = 0 To UBound(arr_affix)
+                    Dim arr_affix_part() As String = Split(arr_affix(i), "|")
+                    If arr_affix_part(1) = "pos" Then
+                        tmp_message = "อักษร -" & arr_affix_part(0) & " ท้ายคำศัพท์ , " & tmp_message
                     Else
-                        tmp_message = "อักษร " & arr_vocap2(0) & "- หน้าคำศัพท์ ," & tmp_message
+                        tmp_message = "อักษร " & arr_affix_part(0) & "- หน้าคำศัพท์ ," & tmp_message
                     End If
-                Next temp_i_0
+                Next i
 
                 txt_keyword.ForeColor = System.Drawing.Color.Brown
                 txt_keyword.Text = vocab_input
@@ -676,7 +676,7 @@ Public Class frm_main
         Try
             Dim tmp_str As String
             Dim tmp_num As Integer
-            Dim tmp_i_1 As Integer
+            Dim tmp_i As Integer
             ' Sorting first makes equal items neighbours, which is all the duplicate pass
             ' compares. Sorted stays set, so any list passed here, the history included, is
             ' alphabetical from then on rather than in lookup order.
@@ -685,11 +685,11 @@ Public Class frm_main
             tmp_num = listbox_name.Items.Count
             If tmp_num > 1 Then
                 tmp_str = listbox_name.Items(tmp_num - 1)
-                For tmp_i_1 = (tmp_num - 2) To 0 Step -1
-                    If listbox_name.Items(tmp_i_1) = tmp_str Then
-                        listbox_name.Items.RemoveAt(tmp_i_1)
+                For tmp_i = (tmp_num - 2) To 0 Step -1
+                    If listbox_name.Items(tmp_i) = tmp_str Then
+                        listbox_name.Items.RemoveAt(tmp_i)
                     Else
-                        tmp_str = listbox_name.Items(tmp_i_1)
+                        tmp_str = listbox_name.Items(tmp_i)
                     End If
                 Next
             End If
@@ -734,49 +734,49 @@ Public Class frm_main
         ' do_translation tries them in that order and stops at the first stem found, so moving a
         ' line changes which stem wins. Example: "reading" gives "ing|pos,re|pre".
         Try
-            ' Str and str_detect are public fields reused as scratch on every call, so they only
-            ' reflect the last word checked.
+            ' str_word and str_detect are public fields reused as scratch on every call, so they
+            ' only reflect the last word checked.
             Me.str_detect = ""
-            Me.Str = Trim(xword)
-            Dim x As Integer = Len(Me.Str)
+            Me.str_word = Trim(xword)
+            Dim x As Integer = Len(Me.str_word)
 
             ' Words shorter than four characters make the start here zero or negative, which Mid
             ' rejects, so they fall to the catch and get an empty result with no affix checks at
             ' all.
-            If (Mid(Me.Str, x - 3, 4) = "able") Then Me.str_detect = Me.str_detect & ",able|pos"
-            If (Mid(Me.Str, x - 3, 4) = "sion") Then Me.str_detect = Me.str_detect & ",sion|pos"
-            If (Mid(Me.Str, x - 3, 4) = "tion") Then Me.str_detect = Me.str_detect & ",tion|pos"
-            If (Mid(Me.Str, x - 3, 4) = "ment") Then Me.str_detect = Me.str_detect & ",ment|pos"
-            If (Mid(Me.Str, x - 3, 4) = "ness") Then Me.str_detect = Me.str_detect & ",ness|pos"
-            If (Mid(Me.Str, 1, 3) = "dis") Then Me.str_detect = Me.str_detect & ",dis|pre"
+            If (Mid(Me.str_word, x - 3, 4) = "able") Then Me.str_detect = Me.str_detect & ",able|pos"
+            If (Mid(Me.str_word, x - 3, 4) = "sion") Then Me.str_detect = Me.str_detect & ",sion|pos"
+            If (Mid(Me.str_word, x - 3, 4) = "tion") Then Me.str_detect = Me.str_detect & ",tion|pos"
+            If (Mid(Me.str_word, x - 3, 4) = "ment") Then Me.str_detect = Me.str_detect & ",ment|pos"
+            If (Mid(Me.str_word, x - 3, 4) = "ness") Then Me.str_detect = Me.str_detect & ",ness|pos"
+            If (Mid(Me.str_word, 1, 3) = "dis") Then Me.str_detect = Me.str_detect & ",dis|pre"
 
-            If (Mid(Me.Str, x - 2, 3) = "ion") Then Me.str_detect = Me.str_detect & ",ion|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ing") Then Me.str_detect = Me.str_detect & ",ing|pos"
-            If (Mid(Me.Str, x - 2, 3) = "est") Then Me.str_detect = Me.str_detect & ",est|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ist") Then Me.str_detect = Me.str_detect & ",ist|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ant") Then Me.str_detect = Me.str_detect & ",ant|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ant") Then Me.str_detect = Me.str_detect & ",ant|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ive") Then Me.str_detect = Me.str_detect & ",ive|pos"
-            If (Mid(Me.Str, x - 2, 3) = "ite") Then Me.str_detect = Me.str_detect & ",ite|pos"
-            If (Mid(Me.Str, x - 2, 3) = "age") Then Me.str_detect = Me.str_detect & ",age|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ion") Then Me.str_detect = Me.str_detect & ",ion|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ing") Then Me.str_detect = Me.str_detect & ",ing|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "est") Then Me.str_detect = Me.str_detect & ",est|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ist") Then Me.str_detect = Me.str_detect & ",ist|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ant") Then Me.str_detect = Me.str_detect & ",ant|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ant") Then Me.str_detect = Me.str_detect & ",ant|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ive") Then Me.str_detect = Me.str_detect & ",ive|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "ite") Then Me.str_detect = Me.str_detect & ",ite|pos"
+            If (Mid(Me.str_word, x - 2, 3) = "age") Then Me.str_detect = Me.str_detect & ",age|pos"
 
 
-            If (Mid(Me.Str, 1, 2) = "un") Then Me.str_detect = Me.str_detect & ",un|pre"
-            If (Mid(Me.Str, 1, 2) = "re") Then Me.str_detect = Me.str_detect & ",re|pre"
-            If (Mid(Me.Str, 1, 2) = "im") Then Me.str_detect = Me.str_detect & ",im|pre"
-            If (Mid(Me.Str, 1, 2) = "in") Then Me.str_detect = Me.str_detect & ",in|pre"
-            If (Mid(Me.Str, 1, 2) = "il") Then Me.str_detect = Me.str_detect & ",il|pre"
-            If (Mid(Me.Str, 1, 2) = "ir") Then Me.str_detect = Me.str_detect & ",ir|pre"
+            If (Mid(Me.str_word, 1, 2) = "un") Then Me.str_detect = Me.str_detect & ",un|pre"
+            If (Mid(Me.str_word, 1, 2) = "re") Then Me.str_detect = Me.str_detect & ",re|pre"
+            If (Mid(Me.str_word, 1, 2) = "im") Then Me.str_detect = Me.str_detect & ",im|pre"
+            If (Mid(Me.str_word, 1, 2) = "in") Then Me.str_detect = Me.str_detect & ",in|pre"
+            If (Mid(Me.str_word, 1, 2) = "il") Then Me.str_detect = Me.str_detect & ",il|pre"
+            If (Mid(Me.str_word, 1, 2) = "ir") Then Me.str_detect = Me.str_detect & ",ir|pre"
 
-            If (Mid(Me.Str, x - 1, 2) = "al") Then Me.str_detect = Me.str_detect & ",al|pos"
-            If (Mid(Me.Str, x - 1, 2) = "ly") Then Me.str_detect = Me.str_detect & ",ly|pos"
-            If (Mid(Me.Str, x - 1, 2) = "ed") Then Me.str_detect = Me.str_detect & ",ed|pos"
-            If (Mid(Me.Str, x - 1, 2) = "es") Then Me.str_detect = Me.str_detect & ",es|pos"
-            If (Mid(Me.Str, x - 1, 2) = "er") Then Me.str_detect = Me.str_detect & ",er|pos"
+            If (Mid(Me.str_word, x - 1, 2) = "al") Then Me.str_detect = Me.str_detect & ",al|pos"
+            If (Mid(Me.str_word, x - 1, 2) = "ly") Then Me.str_detect = Me.str_detect & ",ly|pos"
+            If (Mid(Me.str_word, x - 1, 2) = "ed") Then Me.str_detect = Me.str_detect & ",ed|pos"
+            If (Mid(Me.str_word, x - 1, 2) = "es") Then Me.str_detect = Me.str_detect & ",es|pos"
+            If (Mid(Me.str_word, x - 1, 2) = "er") Then Me.str_detect = Me.str_detect & ",er|pos"
 
-            If (Mid(Me.Str, x - 0, 1) = "s") Then Me.str_detect = Me.str_detect & ",s|pos"
-            If (Mid(Me.Str, x - 0, 1) = "d") Then Me.str_detect = Me.str_detect & ",d|pos"
-            If (Mid(Me.Str, x - 0, 1) = "r") Then Me.str_detect = Me.str_detect & ",r|pos"
+            If (Mid(Me.str_word, x - 0, 1) = "s") Then Me.str_detect = Me.str_detect & ",s|pos"
+            If (Mid(Me.str_word, x - 0, 1) = "d") Then Me.str_detect = Me.str_detect & ",d|pos"
+            If (Mid(Me.str_word, x - 0, 1) = "r") Then Me.str_detect = Me.str_detect & ",r|pos"
 
             ' Drops the leading comma. With no match str_detect is empty, the length here is -1,
             ' Mid throws, and the catch again returns an empty string.
