@@ -420,7 +420,7 @@ Public NotInheritable Class frm_engine
     ''' Double-click toggles the main window. Before showing it, mode 1 is reset and the other
     ''' windows are hidden so only one is visible.
     ''' </summary>
-    Private Sub notify_icon_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles taskbar_icon.MouseDoubleClick
+    Private Sub taskbar_icon_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles taskbar_icon.MouseDoubleClick
         Try
             If frm_main.Visible = True Then
                 frm_about.Hide()

@@ -112,7 +112,7 @@ Public Class frm_main
     ''' Stores the cursor's offset from the window's top-left so the drag keeps the grab point. A
     ''' cursor at (300, 200) on a window at (250, 180) stores (50, 20).
     ''' </summary>
-    Private Sub lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_bar.MouseDown
+    Private Sub lbl_bar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_bar.MouseDown
         Try
             dragOffsetX = mod_common.get_cursor_pos.X - Me.Location.X
             dragOffsetY = mod_common.get_cursor_pos.Y - Me.Location.Y
@@ -121,7 +121,7 @@ Public Class frm_main
         End Try
     End Sub
 
-    Private Sub lblTitle_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_bar.MouseMove
+    Private Sub lbl_bar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_bar.MouseMove
         Try
             ' A cursor at (400, 260) with offset (50, 20) puts the window at (350, 240). Each move
             ' event while the left button is down rewrites the position in the registry, so the
@@ -260,7 +260,7 @@ Public Class frm_main
     ''' Toggles between the strip and the full window, keyed on which resize button is visible, and
     ''' saves the same set_show_mode values as the buttons.
     ''' </summary>
-    Private Sub lblTitle_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_bar.DoubleClick
+    Private Sub lbl_bar_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_bar.DoubleClick
         Try
             'bg_box_small
             Dim rKey As Microsoft.Win32.RegistryKey
@@ -622,7 +622,7 @@ Public Class frm_main
 
 #End Region
 
-    Private Sub labTranslate_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lla_trans.LinkClicked
+    Private Sub lla_trans_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lla_trans.LinkClicked
         Try
             If (Trim(Me.txt_keyword.Text) <> "") Then
                 ' Apostrophes become "-o-", the form used in the vocab column. frm_engine stays
@@ -637,7 +637,7 @@ Public Class frm_main
         End Try
     End Sub
 
-    Private Sub txtWord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_keyword.KeyDown
+    Private Sub txt_keyword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_keyword.KeyDown
         Try
             ' Only the Enter path lowercases; the link click keeps the typed case.
             If e.KeyCode = Keys.Return Then
