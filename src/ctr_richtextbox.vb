@@ -28,7 +28,7 @@ Public Class ctr_richtextbox
                 [Select](RTBstart, FindLength)
 
                 SelectionColor = FontColor
-                SelectionFont = New Font(SelectionFont.FontFamily, CSng(Fontsize), SelectionFont.Style)
+                SelectionFont = New Font(SelectionFont.FontFamily, Fontsize, SelectionFont.Style)
 
                 If FontBold = True Then
                     ' Replaces the style with Bold alone, dropping italic or underline.

@@ -115,11 +115,11 @@ Public NotInheritable Class frm_engine
         Try
             Dim vocab_hot_key As Object
             ' The last left-button position anchors where the result window is placed.
-            If GetAsyncKeyState(1) <> 0 Then 'mouse left button
+            If GetAsyncKeyState(Keys.LButton) <> 0 Then
                 lastClickX = get_cursor_pos.X
                 lastClickY = get_cursor_pos.Y
             End If
-            If GetAsyncKeyState(4) <> 0 Then 'mouse middle button
+            If GetAsyncKeyState(Keys.MButton) <> 0 Then
                 vocab_hot_key = Replace(get_clipboard(), Chr(39), "-o-")
                 If vocab_hot_key <> "" And vocab_input <> vocab_hot_key And Len(vocab_hot_key) < 30 Then
                     frm_main.txt_keyword.Text = ""
@@ -259,13 +259,11 @@ Public NotInheritable Class frm_engine
         Try
             Dim strclipboard As String
             SendKeys.SendWait("^(c)")
-            Dim asciiEncoding As New System.Text.UTF8Encoding()
-            Dim byteArray() As Byte = asciiEncoding.GetBytes(GetClipboardText().ToString())
             Dim patThai As String = "[^A-Za-zก-๙ ]"
             ' Trim runs before the filter, so only outer whitespace is trimmed. Everything except
             ' A-Z, a-z, the Thai range ก-๙ and space is removed: "hello, world!" becomes "hello
             ' world", but ". x" becomes " x" with a leading space.
-            strclipboard = Regex.Replace(Trim((asciiEncoding.GetString(byteArray))), patThai, String.Empty)
+            strclipboard = Regex.Replace(Trim(GetClipboardText()), patThai, String.Empty)
             Return strclipboard
         Catch ex As Exception
             Return ""

@@ -790,9 +790,8 @@ Public Class frm_main
 
     Private Sub rtb_explan_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles rtb_explan.MouseDoubleClick
         Try
-            Dim tmp_txt As String = mod_common.get_word_under_mouse_over_richtextbox(Me.rtb_explan, e.X, e.Y)
-            Dim tmp_vocap As String = Trim(tmp_txt)
-            If (Trim(tmp_vocap) <> "") Then
+            Dim tmp_vocap As String = Trim(mod_common.get_word_under_mouse_over_richtextbox(Me.rtb_explan, e.X, e.Y))
+            If (tmp_vocap <> "") Then
                 ' Passed without apostrophe encoding; the word finder keeps only the letters A-Z
                 ' and a-z, so the word contains none.
                 mod_common.vocab_input = tmp_vocap
@@ -924,7 +923,7 @@ Public Class frm_main
     Private Sub pb_speech_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_speech.Click
         ' SpeakAsync returns at once and queues the text behind any speech still playing, so
         ' repeated clicks are read one after another.
-        p_objSynth.SpeakAsync(Replace(mod_common.vocab_input.ToString, "-o-", "'"))
+        p_objSynth.SpeakAsync(Replace(mod_common.vocab_input, "-o-", "'"))
     End Sub
 
     Private Sub pb_speech_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_speech.MouseHover
@@ -1045,9 +1044,8 @@ Public Class frm_main
     Public Sub load_used_counter_stats()
         Try
             Dim status_web As Boolean = mod_common.check_net_connection("http://www.google.com")
-            Dim status_used_count As Boolean = mod_common.used_count
 
-            If (status_web = True And status_used_count = False) Then
+            If (status_web = True And mod_common.used_count = False) Then
                 Me.wb_stats.Navigate("http://www.maker-site.example/dictionary/advertisements/used-counter.aspx")
                 mod_common.used_count = True
             Else

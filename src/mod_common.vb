@@ -69,8 +69,6 @@ Module mod_common
             Dim iStart, iEnd, textLength As Integer
             Dim poz As Integer
             Dim testChar, InputText As String
-            pt.X = X
-            pt.Y = Y
             Dim ch As String = Nothing
             'Get the character index of the point clicked
             With Rtf
