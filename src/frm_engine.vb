@@ -384,8 +384,6 @@ Public NotInheritable Class frm_engine
           ByVal modifiers As Integer, ByVal iID As Integer)
         Try
             hotkeyID(iID) = GlobalAddAtom(iID.ToString())
-            If hotkeyID(iID) = 0 Then
-            End If
 
             ' Now, use that atom to register my hot key. 
             If RegisterHotKey(Me.Handle, hotkeyID(iID), modifiers, hotkey) = 0 Then
